@@ -22,6 +22,8 @@ Public Class frmMain
         If MonitorControl1.bStop = False Then
             MessageBox.Show("Stop process of monitoring before an exit from the program!", "ISA Monitor", MessageBoxButtons.OK, MessageBoxIcon.Error)
             e.Cancel = True
+        Else
+            SaveProps()
         End If
 
     End Sub
@@ -68,6 +70,7 @@ Public Class frmMain
             End If
 
 
+            MonitorControl1.LogFolder = tmp.Monitor_LogFolder
             MonitorControl1.UsersContains = tmp.Monitor_UsersContains
             MonitorControl1.HostsContains = tmp.Monitor_HostsContains
             MonitorControl1.MaxLines = tmp.Monitor_MaxLines
@@ -100,6 +103,7 @@ Public Class frmMain
             tmp.Maximized = False
         End If
 
+        tmp.Monitor_LogFolder = MonitorControl1.LogFolder
         tmp.Monitor_UsersContains = MonitorControl1.UsersContains
         tmp.Monitor_HostsContains = MonitorControl1.HostsContains
         tmp.Monitor_MaxLines = MonitorControl1.MaxLines
