@@ -183,7 +183,7 @@ Public Class ListControl
             ' 0.75, so it is yellow.
             Dim width2 As Integer = w * LC.Value / LC.Maximum
             Dim p_vcolor As Brush = Brushes.Green
-            Dim ValorPorcentual As Single = LC.Value / LC.Maximum
+            Dim ValorPorcentual As Double = LC.Value / LC.Maximum
             ' Below 0.75 the bar stays green, from 0.75 up to 0.9 it is yellow, and from 0.9
             ' upward it is red.
             If ValorPorcentual >= 0.75 And ValorPorcentual < 0.9 Then p_vcolor = Brushes.Yellow
