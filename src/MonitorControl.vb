@@ -90,11 +90,12 @@ Public Class MonitorControl
                 Me.Fields = New List(Of String)(Line.Substring(8).Split(New Char() {ControlChars.Tab, " "c}, StringSplitOptions.RemoveEmptyEntries))
             ElseIf Line.StartsWith("#") = False Then
                 Dim Entry As String() = Line.Split(ControlChars.Tab)
-                If Matches(Field(Entry, "cs-username"), Me._UsersContains) AndAlso Matches(Field(Entry, "r-host"), Me._HostsContains) Then
+                Dim User As String = Field(Entry, "cs-username")
+                Dim Host As String = Field(Entry, "r-host")
+                If Matches(User, Me._UsersContains) AndAlso Matches(Host, Me._HostsContains) Then
                     Rows.Add(New List(Of ListControlCell)(New ListControlCell() { _
                         New ListControlCell(Field(Entry, "time")), New ListControlCell(Field(Entry, "c-ip")), _
-                        New ListControlCell(Field(Entry, "cs-username")), New ListControlCell(Field(Entry, "r-host")), _
-                        New ListControlCell(Field(Entry, "cs-uri"))}))
+                        New ListControlCell(User), New ListControlCell(Host), New ListControlCell(Field(Entry, "cs-uri"))}))
                 End If
             End If
         Next

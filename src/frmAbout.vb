@@ -5,8 +5,4 @@ Public Class frmAbout
         lblVersion.Text = "Version " & My.Application.Info.Version.ToString
     End Sub
 
-    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        Me.Close()
-    End Sub
-
 End Class
