@@ -137,9 +137,10 @@ Public Class ListControl
         End If
 
         Dim LC As New ListControlCell
-        ' Each cell's Tag must hold the ListControlCell that AddRow stored there, so rows should
-        ' only be added through AddRow.
+        ' Each cell's Tag holds the ListControlCell that AddRow stored there, so rows should only
+        ' be added through AddRow. Cells beyond a row's shorter list have none and are drawn empty.
         LC = DirectCast(Me.dataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Tag, ListControlCell)
+        If LC Is Nothing Then LC = New ListControlCell
 
         Dim text1 As String = LC.Text
 
@@ -158,7 +159,9 @@ Public Class ListControl
         Dim width As Integer = e.CellBounds.Width - (e.CellStyle.Padding.Left + e.CellStyle.Padding.Right)
         Dim height As Integer = textSize.Height + (e.CellStyle.Padding.Top + e.CellStyle.Padding.Bottom)
 
-        g.FillRectangle(New SolidBrush(BackColor), e.CellBounds)
+        Using BackBrush As New SolidBrush(BackColor)
+            g.FillRectangle(BackBrush, e.CellBounds)
+        End Using
 
         ' A Value of -1 marks a text cell. Any other Value draws a usage bar instead of text.
         If LC.Value = -1 Then
@@ -181,7 +184,7 @@ Public Class ListControl
 
             ' Example: w = 100, Value 45, Maximum 60 gives a bar 75 pixels wide at a ratio of
             ' 0.75, so it is yellow.
-            Dim width2 As Integer = w * LC.Value / LC.Maximum
+            Dim width2 As Integer = IIf(LC.Maximum = 0, 0, w * LC.Value / LC.Maximum)
             Dim p_vcolor As Brush = Brushes.Green
             Dim ValorPorcentual As Double = LC.Value / LC.Maximum
             ' Below 0.75 the bar stays green, from 0.75 up to 0.9 it is yellow, and from 0.9
@@ -193,6 +196,7 @@ Public Class ListControl
             e.Graphics.DrawRectangle(Pens.Gray, x, y, w, h)
 
         End If
+        f.Dispose()
 
         ' Stops the grid's own painting, so the cell's Value text is never drawn a second time
         ' over this custom drawing.
@@ -259,7 +263,7 @@ Public Class ListControl
     End Sub
 
     Public Sub LastDisplayed()
-        Me.dataGridView1.FirstDisplayedScrollingRowIndex = Me.dataGridView1.RowCount - 1
+        If Me.dataGridView1.RowCount > 0 Then Me.dataGridView1.FirstDisplayedScrollingRowIndex = Me.dataGridView1.RowCount - 1
     End Sub
 
     Public Function SelectedItems() As Integer

@@ -65,6 +65,9 @@ Public Class ListControlTests
 
             List.Clear()
             Assert.Equal(0, List.Count)
+            ' A row with fewer cells than columns and a bar with no maximum draw without an error.
+            List.AddRow(Cells(New ListControlCell(5, 0)), 20, "e")
+            Grid.DrawToBitmap(Shot, New Rectangle(Point.Empty, Shot.Size))
             List.ClearColumns()
             Assert.Equal(0, Grid.Columns.Count)
         End Using
