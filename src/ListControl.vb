@@ -132,17 +132,14 @@ Public Class ListControl
         ' normal fore colour.
         If Me.dataGridView1.Focused = False Then
             BackColor = IIf(IsSelected, SystemColors.InactiveBorder, e.CellStyle.BackColor)
-            ForeColor = IIf(IsSelected, e.CellStyle.ForeColor, e.CellStyle.ForeColor)
+            ForeColor = e.CellStyle.ForeColor
             ForeColorLabel = IIf(IsSelected, e.CellStyle.ForeColor, Color.Gray)
         End If
 
-        Dim LC As New ListControlCell
         ' Each cell's Tag holds the ListControlCell that AddRow stored there, so rows should only
         ' be added through AddRow. Cells beyond a row's shorter list have none and are drawn empty.
-        LC = DirectCast(Me.dataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Tag, ListControlCell)
+        Dim LC As ListControlCell = DirectCast(Me.dataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Tag, ListControlCell)
         If LC Is Nothing Then LC = New ListControlCell
-
-        Dim text1 As String = LC.Text
 
         Dim f As Font
         If LC.Bold Then
@@ -151,7 +148,7 @@ Public Class ListControl
             f = New Font("Tahoma", 8.25!, FontStyle.Regular)
         End If
 
-        Dim textSize As Size = TextRenderer.MeasureText(e.Graphics, text1, f)
+        Dim textSize As Size = TextRenderer.MeasureText(e.Graphics, LC.Text, f)
         ' The text starts 20 pixels in, which leaves room for a 16 pixel icon drawn at pos - 18.
         ' Without an image the text moves left into that space.
         Dim pos As Integer = e.CellBounds.Left + e.CellStyle.Padding.Left + 20
@@ -168,10 +165,10 @@ Public Class ListControl
 
 
             If IsNothing(LC.Image) = False Then
-                TextRenderer.DrawText(e.Graphics, text1, f, New Rectangle(pos, pos2, width, height), ForeColor, TextFormatFlags.EndEllipsis Or TextFormatFlags.PreserveGraphicsClipping)
+                TextRenderer.DrawText(e.Graphics, LC.Text, f, New Rectangle(pos, pos2, width, height), ForeColor, TextFormatFlags.EndEllipsis Or TextFormatFlags.PreserveGraphicsClipping)
                 g.DrawImage(LC.Image, pos - 18, pos2 - 1, LC.Image.Width, LC.Image.Height)
             Else
-                TextRenderer.DrawText(e.Graphics, text1, f, New Rectangle(pos - 18, pos2, width, height), ForeColor, TextFormatFlags.EndEllipsis Or TextFormatFlags.PreserveGraphicsClipping)
+                TextRenderer.DrawText(e.Graphics, LC.Text, f, New Rectangle(pos - 18, pos2, width, height), ForeColor, TextFormatFlags.EndEllipsis Or TextFormatFlags.PreserveGraphicsClipping)
             End If
 
         Else
