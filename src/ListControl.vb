@@ -149,10 +149,10 @@ Public Class ListControl
         End If
 
         Dim textSize As Size = TextRenderer.MeasureText(e.Graphics, LC.Text, f)
-        ' The text starts 20 pixels in, which leaves room for a 16 pixel icon drawn at pos - 18.
+        ' The text starts 20 pixels in, which leaves room for a 16 pixel icon drawn at TextLeft - 18.
         ' Without an image the text moves left into that space.
-        Dim pos As Integer = e.CellBounds.Left + e.CellStyle.Padding.Left + 20
-        Dim pos2 As Integer = e.CellBounds.Top + e.CellStyle.Padding.Top + 3
+        Dim TextLeft As Integer = e.CellBounds.Left + e.CellStyle.Padding.Left + 20
+        Dim TextTop As Integer = e.CellBounds.Top + e.CellStyle.Padding.Top + 3
         Dim width As Integer = e.CellBounds.Width - (e.CellStyle.Padding.Left + e.CellStyle.Padding.Right)
         Dim height As Integer = textSize.Height + (e.CellStyle.Padding.Top + e.CellStyle.Padding.Bottom)
 
@@ -165,10 +165,10 @@ Public Class ListControl
 
 
             If IsNothing(LC.Image) = False Then
-                TextRenderer.DrawText(e.Graphics, LC.Text, f, New Rectangle(pos, pos2, width, height), ForeColor, TextFormatFlags.EndEllipsis Or TextFormatFlags.PreserveGraphicsClipping)
-                g.DrawImage(LC.Image, pos - 18, pos2 - 1, LC.Image.Width, LC.Image.Height)
+                TextRenderer.DrawText(e.Graphics, LC.Text, f, New Rectangle(TextLeft, TextTop, width, height), ForeColor, TextFormatFlags.EndEllipsis Or TextFormatFlags.PreserveGraphicsClipping)
+                g.DrawImage(LC.Image, TextLeft - 18, TextTop - 1, LC.Image.Width, LC.Image.Height)
             Else
-                TextRenderer.DrawText(e.Graphics, LC.Text, f, New Rectangle(pos - 18, pos2, width, height), ForeColor, TextFormatFlags.EndEllipsis Or TextFormatFlags.PreserveGraphicsClipping)
+                TextRenderer.DrawText(e.Graphics, LC.Text, f, New Rectangle(TextLeft - 18, TextTop, width, height), ForeColor, TextFormatFlags.EndEllipsis Or TextFormatFlags.PreserveGraphicsClipping)
             End If
 
         Else
@@ -181,15 +181,15 @@ Public Class ListControl
 
             ' Example: w = 100, Value 45, Maximum 60 gives a bar 75 pixels wide at a ratio of
             ' 0.75, so it is yellow.
-            Dim width2 As Integer = IIf(LC.Maximum = 0, 0, w * LC.Value / LC.Maximum)
-            Dim p_vcolor As Brush = Brushes.Green
+            Dim BarWidth As Integer = IIf(LC.Maximum = 0, 0, w * LC.Value / LC.Maximum)
+            Dim BarBrush As Brush = Brushes.Green
             Dim ValorPorcentual As Double = LC.Value / LC.Maximum
             ' Below 0.75 the bar stays green, from 0.75 up to 0.9 it is yellow, and from 0.9
             ' upward it is red.
-            If ValorPorcentual >= 0.75 And ValorPorcentual < 0.9 Then p_vcolor = Brushes.Yellow
-            If ValorPorcentual >= 0.9 Then p_vcolor = Brushes.Red
+            If ValorPorcentual >= 0.75 And ValorPorcentual < 0.9 Then BarBrush = Brushes.Yellow
+            If ValorPorcentual >= 0.9 Then BarBrush = Brushes.Red
 
-            e.Graphics.FillRectangle(p_vcolor, x, y, width2, h)
+            e.Graphics.FillRectangle(BarBrush, x, y, BarWidth, h)
             e.Graphics.DrawRectangle(Pens.Gray, x, y, w, h)
 
         End If

@@ -8,7 +8,7 @@ Public Class frmMain
         Process.Start("IExplore.exe", "http://www.vendor.example/")
     End Sub
 
-    Private Sub mnuAbout_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
+    Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
 
         Dim f As New frmAbout
         f.ShowDialog()
